@@ -13,6 +13,7 @@ Namespace ASP
     ''' </summary>
     Public Class theatre_previouslycompletedsurgerylist_aspx
         Inherits Global.Theatre_PreviouslyCompletedSurgeryList
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -694,7 +695,7 @@ Namespace ASP
             ' the outer panel refreshes, as well as on its own updates.
             ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control8))
             ctrl.ID = "upd1"
-            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width:100%;height:100%")
+            TryCast(CObj(ctrl), IAttributeAccessor)?.SetAttribute("style", "width:100%;height:100%")
             Return ctrl
         End Function
 

@@ -1,0 +1,22 @@
+-- The theatre bookings, patients and surgeons that the page reads, in their plainest form.
+CREATE TABLE IF NOT EXISTS PATIENT (
+    PT_NO      VARCHAR(20) PRIMARY KEY, -- stored in upper case
+    PTC_PTNAME VARCHAR(100) NOT NULL
+);
+
+CREATE TABLE IF NOT EXISTS SURGEON (
+    DO_CODE VARCHAR(20) PRIMARY KEY,
+    DO_NAME VARCHAR(100) NOT NULL
+);
+
+-- A booking's surgery is completed once it has an end time.
+CREATE TABLE IF NOT EXISTS THEATBOOK (
+    BOOK_NO      SERIAL PRIMARY KEY,
+    HO_CODE      VARCHAR(10) NOT NULL,
+    PT_NO        VARCHAR(20) NOT NULL REFERENCES PATIENT,
+    DO_CODE      VARCHAR(20) REFERENCES SURGEON,
+    SURGDESC     VARCHAR(500) NOT NULL,
+    SCHEDULEDATE DATE NOT NULL,
+    STARTTIME    TIMESTAMP,
+    ENDTIME      TIMESTAMP
+);
