@@ -25,6 +25,8 @@ as_postgres() { su postgres -c "psql -q -tA -c \"$1\""; }
 [ "$(as_postgres "SELECT 1 FROM pg_database WHERE datname = 'theatre'")" = 1 ] || as_postgres "CREATE DATABASE theatre OWNER theatre"
 PGPASSWORD=theatre psql -q -h localhost -U theatre -d theatre -f db/schema.sql
 
+command -v npm >/dev/null || DEBIAN_FRONTEND=noninteractive apt-get install -y -q npm
+npm install --prefix src --no-audit --no-fund
 dotnet build src/App.vbproj -nologo -v q
 
 cat > "$run/nginx.conf" <<CONF

@@ -21,7 +21,7 @@ Public Class PageTests
         Assert.Contains("id=""divTitle""", page)
         Assert.Contains("id=""btnDialogClose""", page)
         Assert.Contains("id=""divSerachData""", page)
-        Assert.DoesNotContain("tblSurgeryList", page)
+        Assert.DoesNotContain("id=""tblSurgeryList""", page)
     End Sub
 
     <Fact>
@@ -78,7 +78,7 @@ Public Class PageTests
     <Fact>
     Public Sub SearchWithNoMatchGivesAnEmptyList()
         Dim delta = New PageClient().Click("btnSearch", "NOSUCH")
-        Assert.Contains("tblSurgeryList", delta)
+        Assert.Contains("id=""tblSurgeryList""", delta)
         Assert.Empty(PageClient.Rows(delta))
     End Sub
 
@@ -86,7 +86,7 @@ Public Class PageTests
     Public Sub SearchWithBothBoxesEmptyWarnsAndListsNothing()
         Dim delta = New PageClient().Click("btnSearch")
         Assert.Contains("ShowError('Warning','Please Enter At Least One Criteria ');", delta)
-        Assert.DoesNotContain("tblSurgeryList", delta)
+        Assert.DoesNotContain("id=""tblSurgeryList""", delta)
     End Sub
 
     <Fact>
@@ -99,7 +99,7 @@ Public Class PageTests
         Assert.Matches("id=""txtPtNo""[^>]*value="""" />", delta)
         Assert.Matches("id=""txtPtName""[^>]*value="""" />", delta)
         Assert.Contains("<option selected=""selected"" value=""AW"">", delta)
-        Assert.DoesNotContain("tblSurgeryList", delta)
+        Assert.DoesNotContain("id=""tblSurgeryList""", delta)
     End Sub
 
     ' A number that ends in a backslash makes the End mode's LIKE pattern fail in the database.
