@@ -15,8 +15,8 @@ Public Class BrowserTests
                              "--disable-background-networking", "--disable-component-update", "--disable-sync")
         _driver = New ChromeDriver(ChromeDriverService.CreateDefaultService("/usr/bin", "chromedriver"), options)
         _wait = New WebDriverWait(_driver, TimeSpan.FromSeconds(15))
-        _wait.IgnoreExceptionTypes(GetType(NoAlertPresentException))
-        _driver.Navigate().GoToUrl("http://127.0.0.1:8080" & PageClient.PagePath)
+        _wait.IgnoreExceptionTypes(GetType(NoAlertPresentException), GetType(StaleElementReferenceException))
+        _driver.Navigate().GoToUrl(PageClient.Site & PageClient.PagePath)
         _driver.FindElement(By.Name("HoCode")).SendKeys("T1" & Keys.Enter)
         _wait.Until(Function(d) d.FindElement(By.Id("btnSearch")))
     End Sub
