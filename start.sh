@@ -13,7 +13,7 @@ mkdir -p "$run/tmp"
 rm -f "$run/nginx.pid" "$run/fastcgi.pid"
 [ "${1:-}" = stop ] && exit 0
 
-packages="postgresql mono-fastcgi-server4 nginx-light binutils-mingw-w64-x86-64 curl"
+packages="postgresql mono-fastcgi-server4 nginx-light binutils-mingw-w64-x86-64 curl ${TEST_PACKAGES:-}"
 if ! dpkg -s $packages >/dev/null 2>&1; then
   apt-get update -q
   DEBIAN_FRONTEND=noninteractive apt-get install -y -q $packages

@@ -2,9 +2,7 @@
 # Starts the site with start.sh, loads the tests' own rows, runs the tests and stops the site.
 set -euo pipefail
 cd "$(dirname "$0")"
-packages="chromium chromium-driver"
-dpkg -s $packages >/dev/null 2>&1 || { apt-get update -q; DEBIAN_FRONTEND=noninteractive apt-get install -y -q $packages; }
-./start.sh
+TEST_PACKAGES="chromium chromium-driver" ./start.sh
 trap './start.sh stop' EXIT
 PGPASSWORD=theatre psql -q -h localhost -U theatre -d theatre -f tests/data.sql
 dotnet test tests/Tests.vbproj

@@ -3,8 +3,9 @@
 ''' the page and posts back through UpdatePanel1 the way the page's buttons do.
 ''' </summary>
 Public Class PageClient
+    Public Const Site As String = "http://127.0.0.1:8080"
     Public Const PagePath As String = "/Theatre/PreviouslyCompletedSurgeryList.aspx"
-    Private ReadOnly _client As New HttpClient(New HttpClientHandler With {.CookieContainer = New Net.CookieContainer()}) With {.BaseAddress = New Uri("http://127.0.0.1:8080")}
+    Private ReadOnly _client As New HttpClient(New HttpClientHandler With {.CookieContainer = New Net.CookieContainer()}) With {.BaseAddress = New Uri(Site)}
     Private ReadOnly _fields As New Dictionary(Of String, String)
 
     ''' <summary>The address that the last answer came from, after its redirects.</summary>

@@ -31,8 +31,7 @@ Public Class PageTests
         Assert.DoesNotContain("id=""btnDialogClose""", page)
         Assert.DoesNotContain("id=""divSerachData""", page)
         Assert.Equal({"XTQ12X"}, PageClient.Numbers(page))
-        Assert.Matches("id=""lblPatientNo""[^>]*>\s*XTQ12X\s*<", page)
-        Assert.Matches("id=""lblPatientName""[^>]*>\s*Anna Rose Mary\s*<", page)
+        AssertPatientAbove(page, "XTQ12X", "Anna Rose Mary")
     End Sub
 
     <Fact>
@@ -42,8 +41,12 @@ Public Class PageTests
         Assert.Equal({"1", "TQ12", "Rose", "Laparoscopic cholecystectomy w", "Dr. Meena Iyer",
                       "05/03/2026", "05/03/2026 09:30:00 AM", "05/03/2026 11:15:00 AM", "01:45"}, row)
         Assert.Contains("title=""Laparoscopic cholecystectomy with cholangiogram""", delta)
-        Assert.Matches("id=""lblPatientNo""[^>]*>\s*TQ12\s*<", delta)
-        Assert.Matches("id=""lblPatientName""[^>]*>\s*Rose\s*<", delta)
+        AssertPatientAbove(delta, "TQ12", "Rose")
+    End Sub
+
+    Private Shared Sub AssertPatientAbove(html As String, number As String, name As String)
+        Assert.Matches("id=""lblPatientNo""[^>]*>\s*" & number & "\s*<", html)
+        Assert.Matches("id=""lblPatientName""[^>]*>\s*" & name & "\s*<", html)
     End Sub
 
     <Fact>

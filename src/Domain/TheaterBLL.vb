@@ -5,8 +5,8 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>
         ''' The completed surgeries (those with an end time) of the hospital's theatre bookings, for
         ''' the patients that the condition picks. The condition is SQL that begins with AND; it may
-        ''' name THEATBOOK's and PATIENT's columns. Dates and times come as text in the page's
-        ''' dd/MM/yyyy hh:mm:ss tt form, DURATION as hours and minutes.
+        ''' name THEATBOOK's and PATIENT's columns. SCHEDULEDATE comes as text in dd/MM/yyyy form,
+        ''' starttime and endtime in the page's dd/MM/yyyy hh:mm:ss tt form, DURATION as hours and minutes.
         ''' </summary>
         Public Function GetPreviouslyCompletedSurgery(ByVal hoCode As String, ByVal condition As String) As DataTable
             Dim sql As String = "SELECT THEATBOOK.PT_NO, PTC_PTNAME, SURGDESC, 'Dr.' || COALESCE(' ' || DO_NAME, '') AS DONAME," &
