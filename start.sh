@@ -19,6 +19,8 @@ if ! dpkg -s $packages >/dev/null 2>&1; then
   DEBIAN_FRONTEND=noninteractive apt-get install -y -q $packages
 fi
 
+# A socket lock that a killed server left behind stops the start when its PID has been taken again.
+pg_isready -q || rm -f /var/run/postgresql/.s.PGSQL.*.lock
 service postgresql start
 as_postgres() { su postgres -c "psql -q -tA -c \"$1\""; }
 [ "$(as_postgres "SELECT 1 FROM pg_roles WHERE rolname = 'theatre'")" = 1 ] || as_postgres "CREATE ROLE theatre LOGIN PASSWORD 'theatre'"
