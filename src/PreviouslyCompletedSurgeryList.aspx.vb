@@ -36,8 +36,7 @@ Partial Class Theatre_PreviouslyCompletedSurgeryList
                 End If
 
             Catch ex As Exception
-                Dim genFn As New GenFunction
-                genFn.RunScript(Me, "ShowError('Error','Something Wrong Happened ');", True)
+                _genFn.RunScript(Me, "ShowError('Error','Something Wrong Happened ');", True)
             End Try
         End If
         _genFn.RunScript(Me, "SetDatatable();", False)
@@ -45,8 +44,8 @@ Partial Class Theatre_PreviouslyCompletedSurgeryList
 
     Private Sub FillMainRepeater()
         Try
-            Dim bllTest As New TheaterBLL
-            Dim dt As New DataTable
+            Dim bllTheater As New TheaterBLL
+            Dim dt As DataTable
             Dim strCondition As String = ""
 
             Select Case cmbSearch.Value.Trim()
@@ -92,7 +91,7 @@ Partial Class Theatre_PreviouslyCompletedSurgeryList
                 Exit Sub
             End If
 
-            dt = bllTest.GetPreviouslyCompletedSurgery(Session("HoCode"), strCondition)
+            dt = bllTheater.GetPreviouslyCompletedSurgery(Session("HoCode"), strCondition)
             If dt.Rows.Count > 0 Then
                 lblPatientName.InnerText = dt.Rows(0).Item("PTC_PTNAME")
                 lblPatientNo.InnerText = dt.Rows(0).Item("PT_NO")
@@ -141,9 +140,7 @@ Partial Class Theatre_PreviouslyCompletedSurgeryList
         If IsDBNull(myValue) Then
             NullCheckDate = ""
         Else
-            Dim strVal As String = ""
-            strVal = CDate(myValue).ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
-            NullCheckDate = strVal
+            NullCheckDate = CDate(myValue).ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
         End If
     End Function
     Protected Function TrimString(ByVal obj As Object, Len As Integer) As String
