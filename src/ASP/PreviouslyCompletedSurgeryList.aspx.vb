@@ -695,6 +695,7 @@ Namespace ASP
             ' the outer panel refreshes, as well as on its own updates.
             ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control8))
             ctrl.ID = "upd1"
+            ' CObj makes this a check at run time: Mono's UpdatePanel does not implement IAttributeAccessor.
             TryCast(CObj(ctrl), IAttributeAccessor)?.SetAttribute("style", "width:100%;height:100%")
             Return ctrl
         End Function
