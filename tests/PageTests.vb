@@ -1,5 +1,5 @@
 ''' <summary>
-''' The page's jobs and the rules that they rest on, against the site that start.sh serves, with the
+''' What the page does and the rules that it rests on, against the site that start.sh serves, with the
 ''' rows of tests/data.sql.
 ''' </summary>
 Public Class PageTests
