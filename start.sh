@@ -62,7 +62,7 @@ echo $! >"$run/fastcgi.pid"
 nginx -p "$run" -c "$run/nginx.conf"
 
 for _ in $(seq 60); do
-  curl -s -o /dev/null http://127.0.0.1:8080/Login.aspx && { echo "Serving http://127.0.0.1:8080/Theatre/PreviouslyCompletedSurgeryList.aspx"; exit 0; }
+  curl -sf -o /dev/null http://127.0.0.1:8080/Login.aspx && { echo "Serving http://127.0.0.1:8080/Theatre/PreviouslyCompletedSurgeryList.aspx"; exit 0; }
   sleep 1
 done
 echo "The site did not answer; see $run/fastcgi.log" >&2
